@@ -20,7 +20,9 @@ Public MustInherit Class FormTest
     Private tracker As Process
 
     Sub New()
-        socat = Process.Start("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & FarEnd)
+        ' Its output is redirected so that a socat left behind by a failed test holds no pipe of the runner's.
+        socat = Process.Start(New ProcessStartInfo("socat", "pty,raw,echo=0,link=" & Port & " pty,raw,echo=0,link=" & FarEnd) With {
+            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
         WaitFor(Function() File.Exists(Port) AndAlso File.Exists(FarEnd))
         form = New Form1()
         form.Show()
@@ -83,6 +85,7 @@ Public MustInherit Class FormTest
 
     Public Sub Dispose() Implements IDisposable.Dispose
         dialogTimer.Stop()
+        form.SerialPort.Close() ' Mono's SerialPort ignores the container that would dispose it with the form.
         form.Dispose()
         farEndPort?.Close()
         For Each child As Process In {tracker, socat}
