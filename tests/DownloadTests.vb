@@ -1,0 +1,73 @@
+Public Class DownloadTests
+    Inherits FormTest
+
+    Private ReadOnly memory As String() = File.ReadAllLines(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "memory.txt"))
+    ' A folder of its own: Mono's file dialog can hang on closing while it draws thumbnails of images.
+    Private ReadOnly savedFile As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "evvizo-saved")).FullName, "log.txt")
+
+    Sub New()
+        File.Delete(savedFile)
+        form.SaveFileDialog1.FileName = savedFile
+    End Sub
+
+    Private Sub DownloadInterval(ByVal ParamArray entries As String())
+        Answer("Yes")
+        For Each entry As String In entries
+            Answer("OK", entry)
+        Next
+        form.Button3.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Receive_ShowsWhatTheModuleSends()
+        Connect()
+        Far().Write(memory(0) & vbCrLf)
+        WaitFor(Function() form.txtDataReceived.Text = memory(0) & vbCrLf)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadAll_ThenSaveWritesEveryRecord()
+        StartTracker()
+        Connect()
+        Answer("No")
+        form.Button3.PerformClick()
+        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
+        Answer("Save")
+        form.Button4.PerformClick()
+        Assert.Equal(String.Join(vbCrLf, memory) & vbCrLf & Environment.NewLine, File.ReadAllText(savedFile))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadInterval_ThenSaveWritesRecordsInRange()
+        StartTracker()
+        Connect()
+        DownloadInterval("150726", "082000", "150726", "235959")
+        Assert.Equal("Der Befehl $PSRF109,0,150726,082000,150726,235959*38 wurde an das Modul gesendet", form.Label5.Text)
+        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
+        Answer("Save")
+        form.Button4.PerformClick()
+        Assert.Equal(memory(1) & vbCrLf & memory(2) & vbCrLf & Environment.NewLine, File.ReadAllText(savedFile))
+    End Sub
+
+    <Fact>
+    Public Sub DownloadInterval_WrongLengthAbortsWithoutWriting()
+        Connect()
+        DownloadInterval("150726", "0820")
+        Assert.Equal("Abbruch", form.Label5.Text)
+        Thread.Sleep(300)
+        Assert.Equal(0, Far().BytesToRead)
+    End Sub
+
+    <Fact>
+    Public Sub Save_ReportsNothingDownloadedThenNoEntry()
+        StartTracker()
+        Connect()
+        form.Button4.PerformClick()
+        DownloadInterval("170726", "000000", "170726", "235959")
+        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,START,0"))
+        form.Button4.PerformClick()
+        Assert.Equal({"nichts zu speichern", "Wollen Sie das Zeitintervall der gespeicherten GPS Daten bestimmen?", "Startdatum", "Startzeit", "Enddatum", "Endzeit",
+                      "Keine Einträge gefunden, bitte zuerst eine Strecke fahren, laufen oder skaten"}, messages)
+        Assert.False(File.Exists(savedFile))
+    End Sub
+End Class
