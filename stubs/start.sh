@@ -10,6 +10,6 @@ dotnet build stubs/Tracker -v q -nologo
 dotnet build src -v q -nologo
 socat pty,raw,echo=0,link="$port" pty,raw,echo=0,link="$far" &
 trap 'kill $(jobs -p) 2>/dev/null' EXIT
-while [ ! -e "$far" ]; do sleep 0.1; done
+while [ ! -e "$far" ] || [ ! -e "$port" ]; do sleep 0.1; done
 stubs/preload.sh mono stubs/Tracker/bin/Debug/net48/Tracker.exe "$far" stubs/Tracker/memory.txt &
 stubs/preload.sh mono src/bin/Debug/net48/EvviZo.exe
