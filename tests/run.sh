@@ -4,5 +4,5 @@
 set -e
 cd "$(dirname "$0")/.."
 dotnet build tests -v q -nologo
-runner=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+runner=$(dotnet nuget locals global-packages -l | sed -n 's/^global-packages: //p')/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 xvfb-run -a stubs/preload.sh mono "$runner" tests/bin/Debug/net48/EvviZo.Tests.dll -noshadow -parallel none "$@"
