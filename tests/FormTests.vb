@@ -33,7 +33,7 @@ Public Class FormTests
         Dim program As Process = Process.Start("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "EvviZo.exe") & """")
         ' The window can show before it takes clicks, so the click is repeated until the program ends.
         For attempt As Integer = 1 To 10
-            Process.Start("xdotool", "search --sync --onlyvisible --name ""GPS Tracker Analysis"" mousemove --window %1 " &
+            Process.Start("xdotool", "search --onlyvisible --name ""GPS Tracker Analysis"" mousemove --window %1 " &
                           button.X & " " & button.Y & " click 1").WaitForExit()
             If program.WaitForExit(1000) Then Exit Sub
         Next
