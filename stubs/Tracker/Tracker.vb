@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Stand-in for the GPS tracker module, a device these machines lack. It sits on the far end of the
 ''' stand-in serial line, reads CRLF-ended PSRF109 sentences framed as "$body*XX" and answers them:
-''' 11 keeps the seven logging settings, 0 sends the stored records (all, or those in a time
+''' 11 takes the seven logging settings and prints them, 0 sends the stored records (all, or those in a time
 ''' interval) between two $GPLOG lines, 10 erases the memory. Its memory is read at start from a
 ''' file of $GPRMC records. Usage: Tracker.exe FAR_END_OF_LINE MEMORY_FILE
 ''' </summary>
