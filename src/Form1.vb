@@ -317,7 +317,7 @@ Public Class Form1
             Exit Sub
 
         End If
-        onlylog = onlylog.Substring(temp, onlylog.Length - temp)
+        onlylog = logcapture.Substring(temp, logcapture.Length - temp)
         temp = temp + 1
         temp = onlylog.IndexOf("$GPLOG", temp)
         ' The saved text must end before a second "$GPLOG" marker. Without one the download counts

@@ -38,6 +38,19 @@ Public Class DownloadTests
     End Sub
 
     <Fact>
+    Public Sub DownloadAll_SaveSkipsSentencesBeforeTheLog()
+        Connect()
+        Answer("No")
+        form.Button3.PerformClick()
+        ' The module's answer, with a sentence of its own before the log.
+        Far().Write("$GPTXT,01,01,02,ANTSTATUS=OK*3B" & vbCrLf & "$GPLOG,START,5*26" & vbCrLf & String.Join(vbCrLf, memory) & vbCrLf & "$GPLOG,END*30" & vbCrLf)
+        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
+        Answer("Save")
+        form.Button4.PerformClick()
+        Assert.Equal(String.Join(vbCrLf, memory) & vbCrLf & Environment.NewLine, File.ReadAllText(savedFile))
+    End Sub
+
+    <Fact>
     Public Sub DownloadInterval_ThenSaveWritesRecordsInRange()
         StartTracker()
         Connect()
