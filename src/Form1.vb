@@ -318,6 +318,8 @@ Public Class Form1
 
         End If
         onlylog = logcapture.Substring(temp, logcapture.Length - temp)
+        ' onlylog now starts at the first entry, so temp counts from there again.
+        temp = 0
         temp = temp + 1
         temp = onlylog.IndexOf("$GPLOG", temp)
         ' The saved text must end before a second "$GPLOG" marker. Without one the download counts
