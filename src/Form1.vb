@@ -136,9 +136,10 @@ Public Class Form1
     End Sub
 
     Private Sub DataReceived(ByVal sender As Object, ByVal e As System.IO.Ports.SerialDataReceivedEventArgs) Handles SerialPort.DataReceived
-        ' DataReceived runs on a worker thread. Invoke moves the read and the textbox update onto
-        ' the UI thread, and it waits until they finish.
-        txtDataReceived.Invoke(New myDelegate(AddressOf updateTextBox))
+        ' DataReceived runs on a worker thread. BeginInvoke moves the read and the textbox update onto
+        ' the UI thread without waiting for them, so that Close on the UI thread never waits on a
+        ' thread that waits on it. If the port is closed by then, nothing is read.
+        txtDataReceived.BeginInvoke(New myDelegate(Sub() If SerialPort.IsOpen Then updateTextBox()))
     End Sub
 
 
