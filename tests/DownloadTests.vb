@@ -18,6 +18,14 @@ Public Class DownloadTests
         form.Button3.PerformClick()
     End Sub
 
+    ''' <summary>Waits for the end of the module's log, saves it and returns what was written.</summary>
+    Private Function SaveDownloadedLog() As String
+        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
+        Answer("Save")
+        form.Button4.PerformClick()
+        Return File.ReadAllText(savedFile)
+    End Function
+
     <Fact>
     Public Sub Receive_ShowsWhatTheModuleSends()
         Connect()
@@ -31,10 +39,7 @@ Public Class DownloadTests
         Connect()
         Answer("No")
         form.Button3.PerformClick()
-        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
-        Answer("Save")
-        form.Button4.PerformClick()
-        Assert.Equal(String.Join(vbCrLf, memory) & vbCrLf & Environment.NewLine, File.ReadAllText(savedFile))
+        Assert.Equal(String.Join(vbCrLf, memory) & vbCrLf & Environment.NewLine, SaveDownloadedLog())
     End Sub
 
     <Fact>
@@ -44,10 +49,7 @@ Public Class DownloadTests
         form.Button3.PerformClick()
         ' The module's answer, with a sentence of its own before the log.
         Far().Write("$GPTXT,01,01,02,ANTSTATUS=OK*3B" & vbCrLf & "$GPLOG,START,5*26" & vbCrLf & String.Join(vbCrLf, memory) & vbCrLf & "$GPLOG,END*30" & vbCrLf)
-        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
-        Answer("Save")
-        form.Button4.PerformClick()
-        Assert.Equal(String.Join(vbCrLf, memory) & vbCrLf & Environment.NewLine, File.ReadAllText(savedFile))
+        Assert.Equal(String.Join(vbCrLf, memory) & vbCrLf & Environment.NewLine, SaveDownloadedLog())
     End Sub
 
     <Fact>
@@ -56,10 +58,7 @@ Public Class DownloadTests
         Connect()
         DownloadInterval("150726", "082000", "150726", "235959")
         Assert.Equal("Der Befehl $PSRF109,0,150726,082000,150726,235959*38 wurde an das Modul gesendet", form.Label5.Text)
-        WaitFor(Function() form.txtDataReceived.Text.Contains("$GPLOG,END"))
-        Answer("Save")
-        form.Button4.PerformClick()
-        Assert.Equal(memory(1) & vbCrLf & memory(2) & vbCrLf & Environment.NewLine, File.ReadAllText(savedFile))
+        Assert.Equal(memory(1) & vbCrLf & memory(2) & vbCrLf & Environment.NewLine, SaveDownloadedLog())
     End Sub
 
     <Fact>
