@@ -96,7 +96,6 @@ Public Class Form1
     Sub CheckSum(ByVal field As String)
         Dim s As String
         Dim b As Integer
-        Dim c As Integer
 
         If field = "" Then
             s = "*"
