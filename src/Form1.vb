@@ -89,25 +89,25 @@ Public Class Form1
         Label5.Text = "Der Befehl " + senden + " wurde an das Modul gesendet"
     End Sub
     ''' <summary>
-    ''' Computes the NMEA checksum of field and frames the module-level senden with "$" and "*XX".
-    ''' The result goes into senden, not field, so callers must pass senden itself. An empty field
+    ''' Computes the NMEA checksum of body and frames the module-level senden with "$" and "*XX".
+    ''' The result goes into senden, not body, so callers must pass senden itself. An empty body
     ''' gives "*00".
     ''' </summary>
-    Sub CheckSum(ByVal field As String)
+    Sub CheckSum(ByVal body As String)
         Dim s As String
-        Dim b As Integer
+        Dim i As Integer
 
-        If field = "" Then
+        If body = "" Then
             s = "*"
         End If
         's enthält nun die Checksumme und als erster Wert 0
         s = 0
         'i ist der anfangspunkt der werte die addiert werden sollen
-        For b = 1 To Len(field) 'Len(t) ist die länge von der ausgesuchten Zeile
+        For i = 1 To Len(body) 'Len(body) ist die länge von der ausgesuchten Zeile
             ' Only the body is XORed because "$" is added afterwards, and "$" and "*" must stay
             ' outside the checksum.
-            s = s Xor Asc(Mid(field, b, 1))
-            'Mid(t,i,1) rechnet den Wert aus String t ab stelle i, 1 zeichen = ein byte
+            s = s Xor Asc(Mid(body, i, 1))
+            'Mid(body,i,1) rechnet den Wert aus String body ab stelle i, 1 zeichen = ein byte
             'Asc rechnet es in die zugehörige dezimalzahl um
             'Die Bytes werden nun per Xor verknüpft -> s wird zu s Xor (byte)
         Next
