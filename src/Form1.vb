@@ -309,7 +309,6 @@ Public Class Form1
             Exit Sub
 
         End If
-        onlylog = logcapture.Substring(temp, logcapture.Length - temp)
         temp = temp + 1
         temp = logcapture.IndexOf("$", temp)
         If temp = -1 Then
